@@ -395,7 +395,7 @@ Partial Class Form1
         Me.SplitContainer2.Panel2.Controls.Add(Me.DataGridView2)
         Me.SplitContainer2.Panel2.Controls.Add(Me.StatusStrip3)
         Me.SplitContainer2.Size = New System.Drawing.Size(1029, 435)
-        Me.SplitContainer2.SplitterDistance = 1000
+        Me.SplitContainer2.SplitterDistance = 975
         Me.SplitContainer2.TabIndex = 4
         '
         'WebBrowser1

@@ -49,6 +49,7 @@ Public Class Form1
         DataFolder = System.IO.Path.GetTempPath() 'テンポラリフォルダを指定する
         ComboBox1.SelectedIndex = 0 'データの種類を指定
         ComboBox1.SelectedIndex = 0
+        Me.ActiveControl = TextBox1 '最初のフォーカスはテキストボックス（カレントデータグリッドはDataGridView1のまま）
 
         ''コンボボックスにデフォルト値を表示。’Indexに0を設定するとフォーカスを取れない
         '' 初回だけIndexが0になって、選択されたことにならない？ため、0を設定したあと、再度0を設定している。
