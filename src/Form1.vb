@@ -947,23 +947,24 @@ Public Class Form1
         Next
         CCount()
     End Sub
-    Private Sub DataGridView1_Sorted(sender As Object, ByVal e As EventArgs)
+    Private Sub DataGridView1_Sorted(sender As Object, ByVal e As EventArgs) Handles DataGridView1.Sorted, DataGridView2.Sorted
         RColor()
     End Sub
 
     Private Sub 背景色を初期化するToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 背景色を初期化するToolStripMenuItem.Click
-        Dim i As Integer = DataGridView1.RowCount
+        Dim i As Integer = TDGV.RowCount
         Dim k As Integer
         ' Resets only the rows currently displayed. Rows hidden by a filter keep their checks.
-        For k = 0 To i - 1
-            TDGV.Item(19, k).Value = 0
+        ' Walks from the last row up, because a reset row leaves a view filtered on c.
+        For k = i - 1 To 0 Step -1
             TDGV.Rows(k).DefaultCellStyle.BackColor = Nothing
+            TDGV.Item(19, k).Value = 0
         Next
     End Sub
     Private Sub 選択範囲をコピーするToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 選択範囲をコピーするToolStripMenuItem.Click
         ' Header text is included in the copied range, unlike the grid's designer setting.
         TDGV.ClipboardCopyMode = DataGridViewClipboardCopyMode.EnableAlwaysIncludeHeaderText
-        System.Windows.Forms.Clipboard.SetDataObject(DataGridView1.GetClipboardContent())
+        System.Windows.Forms.Clipboard.SetDataObject(TDGV.GetClipboardContent())
     End Sub
 
     Private Sub 借方科目ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 借方科目ToolStripMenuItem.Click
@@ -972,18 +973,22 @@ Public Class Form1
 
     Private Sub 貸方科目ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 貸方科目ToolStripMenuItem.Click
         RadioButton2.Focus()
+        RadioButton2.Checked = True
     End Sub
 
     Private Sub 両科目ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 両科目ToolStripMenuItem.Click
         RadioButton4.Focus()
+        RadioButton4.Checked = True
     End Sub
 
     Private Sub 金額ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 金額ToolStripMenuItem.Click
         RadioButton5.Focus()
+        RadioButton5.Checked = True
     End Sub
 
     Private Sub 摘要ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 摘要ToolStripMenuItem.Click
         RadioButton3.Focus()
+        RadioButton3.Checked = True
     End Sub
 
     Private Sub CheckBox2_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox2.CheckedChanged
@@ -1051,11 +1056,12 @@ Public Class Form1
 
     Private Sub 無効ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 無効ToolStripMenuItem.Click
         '奇数行の色を無効にして全部白に
-        TDGV.AlternatingRowsDefaultCellStyle = Nothing
+        TDGV.AlternatingRowsDefaultCellStyle = New DataGridViewCellStyle
     End Sub
 
     Private Sub 借方科目ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles 借方科目ToolStripMenuItem1.Click
         RadioButton1.Focus()
+        RadioButton1.Checked = True
     End Sub
 
     Private Sub 仕訳番号ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 仕訳番号ToolStripMenuItem.Click
@@ -1133,6 +1139,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
+        WebBrowser1.Visible = False
         OpenFileDialog2.ShowDialog()
     End Sub
 
