@@ -530,7 +530,7 @@ Public Class Form1
             dview = ds2.Tables(0).DefaultView
             BindingSource1.DataSource = ds2.Tables(0)
         End If
-        TDGV.DataSource = BindingSource1
+        TDGV.DataSource = dview
 
         '列幅の調整計算
 
@@ -945,6 +945,7 @@ Public Class Form1
                 TDGV.Rows(ii).DefaultCellStyle.BackColor = Color.Plum
             End If
         Next
+        TDGV.BindingContext(TDGV.DataSource).EndCurrentEdit() '現在行のチェックもデータに確定する
         CCount()
     End Sub
     Private Sub DataGridView1_Sorted(sender As Object, ByVal e As EventArgs) Handles DataGridView1.Sorted, DataGridView2.Sorted
@@ -1166,7 +1167,7 @@ Public Class Form1
             dview = ds2.Tables(0).DefaultView
             BindingSource1.DataSource = ds2.Tables(0)
         End If
-        TDGV.DataSource = BindingSource1
+        TDGV.DataSource = dview
 
         TDGV.Columns("日付").Width = "80"
         TDGV.Columns("No").Width = "50"
@@ -1230,11 +1231,13 @@ Public Class Form1
         ' and restoring. TDGV_NO chooses ds1 or ds2 to match.
         TDGV = DataGridView1
         TDGV_NO = 1
+        If ds1.Tables.Count > 0 Then dview = ds1.Tables(0).DefaultView 'このグリッドのデータを抽出の対象にする
     End Sub
 
     Private Sub DataGridView2_GotFocus(sender As Object, e As EventArgs) Handles DataGridView2.GotFocus
         TDGV = DataGridView2
         TDGV_NO = 2
+        If ds2.Tables.Count > 0 Then dview = ds2.Tables(0).DefaultView 'このグリッドのデータを抽出の対象にする
     End Sub
 
     Private Sub datagridview1_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles DataGridView1.Scroll
