@@ -10,6 +10,11 @@ Imports System.Reflection
 Module Harness
     Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
 
+    Sub New()
+        'A fault in a handler or at paint fails the test, where Mono would open its exception window
+        Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
+    End Sub
+
     Function Shown() As Form1
         Dim f As New Form1
         f.Show()
@@ -91,6 +96,21 @@ Module Harness
     Function Column(grid As DataGridView, name As String) As Object()
         Return grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(name).Value).ToArray()
     End Function
+
+    Function Numbers(grid As DataGridView) As Integer()
+        Return Column(grid, "No").Select(Function(n) CInt(n)).ToArray()
+    End Function
+
+    Function Checks(grid As DataGridView) As Integer()
+        Return Column(grid, "c").Select(Function(c) CInt(c)).ToArray()
+    End Function
+
+    Sub AssertColours(grid As DataGridView)
+        Dim colours = {Color.Empty, Color.Aquamarine, Color.Gold, Color.Plum}
+        For Each row As DataGridViewRow In grid.Rows
+            Assert.Equal(colours(CInt(row.Cells("c").Value)), row.DefaultCellStyle.BackColor)
+        Next
+    End Sub
 
     Sub Filter(f As Form1, radio As RadioButton, text As String)
         radio.Checked = True

@@ -1,7 +1,10 @@
 Public Class ImportTests
     <Fact>
     Sub J2_ImportShowsTheRowsInTheMainGridWithTotals()
-        Dim f = Import(Shown())
+        Dim f = Shown()
+        Dim path = WriteR4()
+        Pick(f.Button1, f.OpenFileDialog1, path)
+        Assert.EndsWith("〔 " & IO.Path.GetFileNameWithoutExtension(path) & " 〕", f.Text)
         Dim grid = f.DataGridView1
         Assert.Equal(4, grid.RowCount)
         Assert.Equal(0, f.DataGridView2.RowCount)

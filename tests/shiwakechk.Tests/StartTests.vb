@@ -7,7 +7,8 @@ Public Class StartTests
             .UseShellExecute = False, .RedirectStandardError = True}
         Dim errors As New Text.StringBuilder
         Using p = Process.Start(info)
-            AddHandler p.ErrorDataReceived, Sub(s, e) If e.Data IsNot Nothing Then errors.AppendLine(e.Data)
+            'Mono's X11 layer now and then warns of the locale modifiers at start: not the program's fault
+            AddHandler p.ErrorDataReceived, Sub(s, e) If e.Data IsNot Nothing AndAlso e.Data <> "Could not set X locale modifiers" Then errors.AppendLine(e.Data)
             p.BeginErrorReadLine()
             Threading.Thread.Sleep(8000)
             Dim running = Not p.HasExited
