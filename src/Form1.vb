@@ -956,7 +956,7 @@ Public Class Form1
         Dim i As Integer = TDGV.RowCount
         Dim k As Integer
         ' Resets only the rows currently displayed. Rows hidden by a filter keep their checks.
-        ' Walks from the last row up, because a reset row leaves a view filtered on c.
+        ' Walks from the last row up and clears the colour first, because a reset row leaves a view filtered on c.
         For k = i - 1 To 0 Step -1
             TDGV.Rows(k).DefaultCellStyle.BackColor = Nothing
             TDGV.Item(19, k).Value = 0
