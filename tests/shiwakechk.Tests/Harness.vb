@@ -25,7 +25,6 @@ Module Harness
     ''' <summary>Raises a control's event through its protected On... method.</summary>
     Sub Raise(target As Object, method As String, e As EventArgs)
         Dim m = target.GetType().GetMethod(method, Flags, Nothing, {e.GetType()}, Nothing)
-        If m Is Nothing Then m = target.GetType().GetMethod(method, Flags)
         m.Invoke(target, {e})
         Application.DoEvents()
     End Sub
