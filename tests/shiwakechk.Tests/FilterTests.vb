@@ -27,13 +27,14 @@ Public Class FilterTests
     <Fact>
     Sub J7_F1ToF5PickTheSearchField()
         Using f = Import(Shown())
+            'F2 first: 借方コード is checked at start, so F1 is tried after another field
             Dim cases = {
-                (f.借方科目ToolStripMenuItem1, f.RadioButton1, "111", {1}),
                 (f.貸方科目ToolStripMenuItem, f.RadioButton2, "111", {2, 3}),
+                (f.借方科目ToolStripMenuItem1, f.RadioButton1, "111", {1}),
                 (f.両科目ToolStripMenuItem, f.RadioButton4, "111", {1, 2, 3}),
                 (f.金額ToolStripMenuItem, f.RadioButton5, "5000", {3}),
                 (f.摘要ToolStripMenuItem, f.RadioButton3, "振込", {4})}
-            For Each c In {cases(1), cases(0), cases(2), cases(3), cases(4)}
+            For Each c In cases
                 c.Item1.PerformClick()
                 Assert.True(c.Item2.Checked, c.Item1.Text)
                 f.TextBox1.Text = c.Item3
