@@ -1124,6 +1124,7 @@ Public Class Form1
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         SaveFileDialog1.FileName = System.IO.Path.GetFileNameWithoutExtension(TargetFilePath)
         SaveFileDialog1.ShowDialog()
+        TextBox1.Focus()
     End Sub
 
     Private Sub SaveFileDialog1_FileOk(sender As Object, e As CancelEventArgs) Handles SaveFileDialog1.FileOk
@@ -1142,6 +1143,7 @@ Public Class Form1
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
         WebBrowser1.Visible = False
         OpenFileDialog2.ShowDialog()
+        TextBox1.Focus()
     End Sub
 
     Private Sub OpenFileDialog2_FileOk(sender As Object, e As CancelEventArgs) Handles OpenFileDialog2.FileOk

@@ -22,4 +22,15 @@ Public Class SaveRestoreTests
             Assert.Contains("データ数 4  チェック1の数 1  チェック2の数 0  チェック3の数 1", g.ToolStripStatusLabel1.Text)
         End Using
     End Sub
+
+    <Fact>
+    Sub J9_AfterEitherDialogTheFocusLeavesItsButtonSoTheKeysReachTheGrid()
+        Using f = Import(Shown())
+            For Each button In {f.Button3, f.Button5}
+                button.Focus()
+                Modal(AddressOf button.PerformClick, Sub() Return)
+                Assert.True(f.TextBox1.Focused, button.Text)
+            Next
+        End Using
+    End Sub
 End Class
