@@ -1032,6 +1032,18 @@ Public Class Form1
 
     End Sub
 
+    Private Sub DataGridView1_FontChanged(sender As Object, e As EventArgs) Handles DataGridView1.FontChanged, DataGridView2.FontChanged
+        'フォントサイズをセルと見出しに反映し、行の高さを文字が収まる高さにする
+        Dim grid As DataGridView = sender
+        grid.DefaultCellStyle.Font = grid.Font
+        grid.ColumnHeadersDefaultCellStyle.Font = grid.Font
+        grid.RowHeadersDefaultCellStyle.Font = grid.Font
+        grid.RowTemplate.Height = grid.Font.Height + 5 'Monoは行に収まらない文字を描かない
+        For Each row As DataGridViewRow In grid.Rows
+            row.Height = grid.RowTemplate.Height
+        Next
+    End Sub
+
     Private Sub C1のみ表示ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles C1のみ表示ToolStripMenuItem1.Click
         ' Replaces the current filter entirely instead of narrowing it.
         NowFilter = "c='1'" 'フィルタ条件を保存

@@ -112,12 +112,24 @@ Public Class CheckTests
     End Sub
 
     <Fact>
-    Sub J8_FontSizeItemsSetTheGridFont()
+    Sub J8_FontSizeItemsSetTheFontTheCellsAreDrawnWith()
         Using f = Import(Shown())
+            Dim grid = f.DataGridView1
             For Each item In {f.ToolStripMenuItem6, f.ToolStripMenuItem5, f.ToolStripMenuItem4, f.ToolStripMenuItem3, f.ToolStripMenuItem2}
                 item.PerformClick()
-                Assert.Equal(CSng(item.Text), f.DataGridView1.Font.Size)
+                Assert.Equal(CSng(item.Text), grid.Rows(0).Cells("日付").InheritedStyle.Font.Size)
+                Assert.Equal(CSng(item.Text), grid.Columns("日付").HeaderCell.InheritedStyle.Font.Size)
             Next
+            'At 12 a date is drawn, not left out of a row too low for it, also in the rows a filter makes
+            Filter(f, f.RadioButton1, "131")
+            grid.ClearSelection()
+            Using picture As New Bitmap(grid.Width, grid.Height)
+                grid.DrawToBitmap(picture, New Rectangle(Point.Empty, grid.Size))
+                Dim cell = grid.GetCellDisplayRectangle(grid.Columns("日付").Index, 1, False)
+                Dim ink = From x In Enumerable.Range(cell.Left + 1, cell.Width - 2), y In Enumerable.Range(cell.Top + 1, cell.Height - 2)
+                          Where picture.GetPixel(x, y).GetBrightness() < 0.5
+                Assert.NotEmpty(ink)
+            End Using
         End Using
     End Sub
 
