@@ -1116,9 +1116,14 @@ Public Class Form1
     End Sub
 
     Private Sub チェックのみToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles チェックのみToolStripMenuItem.Click
-        ' Narrows the current filter by AND. The parentheses keep the OR conditions grouped, and
-        ' each use adds the clause again.
-        NowFilter = NowFilter & " and (c='1' or c='2' or c='3')" 'フィルタ条件を保存
+        ' Narrows the filter of the current view by AND. The parentheses keep the OR conditions of
+        ' both sides grouped, and each use adds the clause again. A view with no filter takes the
+        ' clause alone.
+        If dview.RowFilter = "" Then
+            NowFilter = "(c='1' or c='2' or c='3')" 'フィルタ条件を保存
+        Else
+            NowFilter = "(" & dview.RowFilter & ") and (c='1' or c='2' or c='3')" 'フィルタ条件を保存
+        End If
         dview.RowFilter = NowFilter
         RColor()
     End Sub

@@ -38,6 +38,8 @@ Public Class CheckTests
             Press(grid, "1"c, 0)
             Press(grid, "2"c, 1)
             Press(grid, "3"c, 2)
+            f.チェックのみToolStripMenuItem.PerformClick()
+            Assert.Equal({1, 2, 3}, Numbers(grid))
             Dim views = {(f.C1のみ表示ToolStripMenuItem1, {1}), (f.C2のみ表示ToolStripMenuItem1, {2}),
                          (f.C3のみ表示ToolStripMenuItem1, {3}), (f.すべてのチェックを表示ToolStripMenuItem, {1, 2, 3})}
             For Each v In views
@@ -45,10 +47,14 @@ Public Class CheckTests
                 Assert.Equal(v.Item2, Numbers(grid))
                 AssertColours(grid)
             Next
-            Filter(f, f.RadioButton4, "411")
+            'Ctrl+9 narrows the view the grid shows: both sides of an either-code filter, or no filter at all
+            Filter(f, f.RadioButton4, "131")
             f.チェックのみToolStripMenuItem.PerformClick()
-            Assert.Equal({1}, Numbers(grid))
+            Assert.Equal({3}, Numbers(grid))
             AssertColours(grid)
+            Filter(f, f.RadioButton4, "")
+            f.チェックのみToolStripMenuItem.PerformClick()
+            Assert.Equal({1, 2, 3}, Numbers(grid))
         End Using
     End Sub
 
