@@ -530,6 +530,7 @@ Public Class Form1
             dview = ds2.Tables(0).DefaultView
             BindingSource1.DataSource = ds2.Tables(0)
         End If
+        dview.RowFilter = "" '前のデータの抽出条件を外し、取り込んだ全行を表示する
         TDGV.DataSource = dview
 
         '列幅の調整計算

@@ -55,6 +55,8 @@ Public Class CheckTests
             Filter(f, f.RadioButton4, "")
             f.チェックのみToolStripMenuItem.PerformClick()
             Assert.Equal({1, 2, 3}, Numbers(grid))
+            Import(f) 'a new import shows all its rows, whatever view the grid had
+            Assert.Equal({0, 0, 0, 0}, Checks(grid))
         End Using
     End Sub
 
