@@ -946,7 +946,7 @@ Public Class Form1
                 TDGV.Rows(ii).DefaultCellStyle.BackColor = Color.Plum
             End If
         Next
-        TDGV.BindingContext(TDGV.DataSource).EndCurrentEdit() '現在行のチェックもデータに確定する
+        If TDGV.DataSource IsNot Nothing Then TDGV.BindingContext(TDGV.DataSource).EndCurrentEdit() '現在行のチェックもデータに確定する（取込み前のグリッドにはデータがない）
         CCount()
     End Sub
     Private Sub DataGridView1_Sorted(sender As Object, ByVal e As EventArgs) Handles DataGridView1.Sorted, DataGridView2.Sorted

@@ -147,6 +147,7 @@ Public Class CheckTests
             Press(f.DataGridView1, "3"c, 0, 1, 2, 3)
             Dim grid = f.DataGridView2
             Raise(grid, "OnGotFocus", EventArgs.Empty)
+            Press(grid, "1"c) 'a key on the second grid before its import changes nothing
             Import(f, R4("2021/06/01", 7, "111", "現金", 700, "411", "売上高", 700, "右の一行目"),
                       R4("2021/06/02", 8, "131", "普通預金", 800, "411", "売上高", 800, "右の二行目"))
             Press(grid, "1"c, 0, 1)
