@@ -94,7 +94,7 @@ Public Class Form1
                     q = q & "<借方補助コード>" & HairetsuData(13) & "</借方補助コード>" & "<借方補助>" & HairetsuData(14) & "</借方補助>" ' 借方補助科目コード
                     q = q & "<借方部門コード>" & HairetsuData(9) & "</借方部門コード>" & "<借方部門>" & HairetsuData(10) & "</借方部門>" '借方部門
                     q = q & "<借方消費税>" & HairetsuData(18) & "</借方消費税>" '借方消費税
-                    q = q & "<貸方金額>" & HairetsuData(28) & "</貸方金額>" '貸方金額
+                    q = q & "<貸方金額>" & Val(HairetsuData(28)) & "</貸方金額>" '貸方金額
                     q = q & "<貸方コード>" & HairetsuData(24) & "</貸方コード>" & "<貸方科目>" & HairetsuData(25) & "</貸方科目>" '貸方コード、貸方科目
                     q = q & "<貸方補助コード>" & HairetsuData(26) & "</貸方補助コード>" & "<貸方補助>" & HairetsuData(27) & "</貸方補助>" '貸方補助
                     q = q & "<貸方部門コード>" & HairetsuData(22) & "</貸方部門コード>" & "<貸方部門>" & HairetsuData(23) & "</貸方部門>" '貸方部門
@@ -102,9 +102,9 @@ Public Class Form1
                     q = q & "<摘要>" & HairetsuData(35) & "</摘要><c>0</c></shiwake>" '摘要
                     hsb.AppendLine(q)
                 Catch ex As Exception
-                    ' A row with too few fields or an unparsable value ends the whole read. The
-                    ' rows gathered so far are still written, so the grid can show a shortened
-                    ' journal without any message.
+                    ' A row with too few fields ends the whole read with a message. The rows
+                    ' gathered so far are still written and shown.
+                    MsgBox("エラーが発生しました")
                     Exit While
                     '処理時にエラーが発生していれば中断
                 End Try
@@ -157,7 +157,7 @@ Public Class Form1
                 q = q & "<借方補助コード>" & HairetsuData(10) & "</借方補助コード>" & "<借方補助>" & HairetsuData(11) & "</借方補助>" ' 借方補助科目コード
                 q = q & "<借方部門コード>" & HairetsuData(12) & "</借方部門コード>" & "<借方部門>" & HairetsuData(13) & "</借方部門>" '借方部門
                 q = q & "<借方消費税>" & HairetsuData(7) & "</借方消費税>" '借方消費税
-                q = q & "<貸方金額>" & HairetsuData(23) & "</貸方金額>" '貸方金額
+                q = q & "<貸方金額>" & Val(HairetsuData(23)) & "</貸方金額>" '貸方金額
                 q = q & "<貸方コード>" & HairetsuData(14) & "</貸方コード>" & "<貸方科目>" & HairetsuData(15) & "</貸方科目>" '貸方コード、貸方科目
                 q = q & "<貸方補助コード>" & HairetsuData(19) & "</貸方補助コード>" & "<貸方補助>" & HairetsuData(20) & "</貸方補助>" '貸方補助
                 q = q & "<貸方部門コード>" & HairetsuData(21) & "</貸方部門コード>" & "<貸方部門>" & HairetsuData(22) & "</貸方部門>" '貸方部門
@@ -165,6 +165,7 @@ Public Class Form1
                 q = q & "<摘要>" & HairetsuData(24) & "</摘要><c>0</c></shiwake>" '摘要
                 hsb.AppendLine(q)
             Catch ex As Exception
+                MsgBox("エラーが発生しました")
                 Exit While
                 '処理時にエラーが発生していれば中断
             End Try
@@ -321,6 +322,7 @@ Public Class Form1
                     q = q & "<摘要>" & StrConv(Trim(HairetsuData(29)), VbStrConv.Wide, 0) & "  " & StrConv(Trim(HairetsuData(31)), VbStrConv.Wide, 0) & "</摘要><c>0</c></shiwake>" '摘要
                     hsb.AppendLine(q)
                 Catch ex As Exception
+                    MsgBox("エラーが発生しました")
                     Exit While
                     '処理時にエラーが発生していれば中断
                 End Try
@@ -359,9 +361,9 @@ Public Class Form1
                 ' that header produces no rows.
                 If s = Nothing Then
                     '０行目はデータがないか
-                ElseIf s.Substring(0, 2) = "番号" Then
+                ElseIf Mid(s, 1, 2) = "番号" Then
                     xchck = 1 '番号で始まる場合はCSVの見出し
-                ElseIf s.Substring(1, 2) = "番号" Then
+                ElseIf Mid(s, 2, 2) = "番号" Then
                     xchck = 1 ' /で始まる場合もあり
                 End If
             ElseIf xchck = 1 Then
@@ -387,7 +389,7 @@ Public Class Form1
                     End If
                     ' One amount field fills both debit and credit amount, so every converted row
                     ' balances.
-                    q = q & "<貸方金額>" & HairetsuData(10) & "</貸方金額>" '貸方金額
+                    q = q & "<貸方金額>" & Val(HairetsuData(10)) & "</貸方金額>" '貸方金額
                     q = q & "<貸方コード>" & HairetsuData(6) & "</貸方コード>" & "<貸方科目>" & Trim(HairetsuData(7)) & "</貸方科目>" '貸方コード、貸方科目
                     q = q & "<貸方補助コード>" & HairetsuData(8) & "</貸方補助コード>" & "<貸方補助>" & HairetsuData(9) & "</貸方補助>" '貸方補助
                     q = q & "<貸方部門コード></貸方部門コード>" & "<貸方部門></貸方部門>" '貸方部門
@@ -399,6 +401,7 @@ Public Class Form1
                     q = q & "<摘要>" & Trim(HairetsuData(11)) & "</摘要><c>0</c></shiwake>" '摘要
                     hsb.AppendLine(q)
                 Catch ex As Exception
+                    MsgBox("エラーが発生しました")
                     Exit While
                     '処理時にエラーが発生していれば中断
                 End Try
@@ -434,9 +437,9 @@ Public Class Form1
             If xchck = 0 Then '０行目は除外
                 If s = Nothing Then
                     '０行目はデータがないか、番号
-                ElseIf s.Substring(0, 2) = "番号" Then
+                ElseIf Mid(s, 1, 2) = "番号" Then
                     xchck = 1 '番号で始まる場合はCSVの見出し
-                ElseIf s.Substring(1, 2) = "番号" Then
+                ElseIf Mid(s, 2, 2) = "番号" Then
                     xchck = 1 ' /で始まる場合もあり
                 End If
             ElseIf xchck = 1 Then
@@ -459,7 +462,7 @@ Public Class Form1
                     Else
                         q = q & "<借方消費税></借方消費税>" '借方消費税
                     End If
-                    q = q & "<貸方金額>" & HairetsuData(12) & "</貸方金額>" '貸方金額
+                    q = q & "<貸方金額>" & Val(HairetsuData(12)) & "</貸方金額>" '貸方金額
                     q = q & "<貸方コード>" & HairetsuData(8) & "</貸方コード>" & "<貸方科目>" & Trim(HairetsuData(9)) & "</貸方科目>" '貸方コード、貸方科目
                     q = q & "<貸方補助コード>" & HairetsuData(10) & "</貸方補助コード>" & "<貸方補助>" & HairetsuData(11) & "</貸方補助>" '貸方補助
                     q = q & "<貸方部門コード></貸方部門コード>" & "<貸方部門></貸方部門>" '貸方部門
@@ -471,6 +474,7 @@ Public Class Form1
                     q = q & "<摘要>" & Trim(HairetsuData(13)) & "</摘要><c>0</c></shiwake>" '摘要
                     hsb.AppendLine(q)
                 Catch ex As Exception
+                    MsgBox("エラーが発生しました")
                     Exit While
                     '処理時にエラーが発生していれば中断
                 End Try

@@ -26,12 +26,18 @@ Public Class ImportTests
     End Sub
 
     <Fact>
-    Sub ImportStopsAtAShortRowAndSkipsOnlyTheHeader()
-        Using f = Import(Shown(),
-                         R4("2021/05/01", 1, "111", "現金", 100, "411", "売上高", 100, "一行目"),
-                         "2021/05/02,short,row",
-                         R4("2021/05/03", 3, "111", "現金", 300, "411", "売上高", 300, "三行目"))
+    Sub ImportTakesABlankCreditAsZeroAndWarnsAndStopsAtAShortRow()
+        Using f = Shown()
+            Dim blankCredit = R4("2021/05/01", 1, "111", "現金", 100, "411", "売上高", 0, "一行目").Split(","c)
+            blankCredit(28) = ""
+            f.OpenFileDialog1.FileName = WriteR4(String.Join(",", blankCredit),
+                                                 "2021/05/02,short,row",
+                                                 R4("2021/05/03", 3, "111", "現金", 300, "411", "売上高", 300, "三行目"))
+            Dim warned = False
+            Modal(Sub() Raise(f.OpenFileDialog1, "OnFileOk", New ComponentModel.CancelEventArgs), Sub() warned = True)
+            Assert.True(warned)
             Assert.Equal({"一行目"}, Column(f.DataGridView1, "摘要"))
+            Assert.Equal(New Object() {0L}, Column(f.DataGridView1, "貸方金額"))
         End Using
     End Sub
 End Class
