@@ -34,8 +34,8 @@ Public Class Form1
     Dim XmlHead As String = "<?xml version=""1.0"" encoding=""Shift-JIS"" ?><?xml-stylesheet type=""text/xsl"" ?><data>"
     Dim XmlFoot As String = "</data>"
     ''' <summary>
-    ''' Only the file numbered by the current x is deleted. Temporary files from earlier imports in
-    ''' the same session stay in the temp folder.
+    ''' Only the file numbered by the current x is left to delete here: GetData deletes the file of
+    ''' the previous import before it converts the next one.
     ''' </summary>
     Private Sub Form1_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
         '終了時の処理
@@ -496,6 +496,7 @@ Public Class Form1
         ''まず変数を初期化し、取込元ファイルエンコードの違いにより取り込み条件分岐
         If TDGV_NO = 1 Then ds1.Clear() Else ds2.Clear()
         '変数初期化
+        System.IO.File.Delete(DataFolder & "zaimu" & x & ".xml") '前回の取込みのテンポラリファイルを削除する
         If DataType = 0 Then
             EpsonR4()
         ElseIf DataType = 1 Then
