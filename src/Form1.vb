@@ -694,9 +694,8 @@ Public Class Form1
     End Sub
 
     Private Sub ChkBox()
-        Dim sss As Object = TDGV.DataSource
         ' Before any data is bound the grid has no columns, and Columns("No") would be Nothing.
-        If sss Is Nothing Then
+        If TDGV.DataSource Is Nothing Then
             Exit Sub
         End If
         If CheckBox1.Checked Then
@@ -799,18 +798,14 @@ Public Class Form1
     End Sub
 
     Private Sub TextBox1_GotFocus(sender As Object, e As EventArgs) Handles TextBox1.GotFocus
-        ' TextBox1 has MaxLength 30, so the length always fits in a Byte.
-        Dim ix As Byte = TextBox1.TextLength
-        TextBox1.Select(0, ix)
+        TextBox1.Select(0, TextBox1.TextLength)
     End Sub
 
     Private Sub RadioButton1_GotFocus(sender As Object, e As EventArgs) Handles RadioButton1.GotFocus
         Dim ix As Integer
-        Dim theResult As Boolean
         ' Keeps only text that parses as an integer: "0123" becomes "123", and "1,000" or "abc"
         ' clears the box.
-        theResult = Integer.TryParse(TextBox1.Text, ix)
-        If theResult Then
+        If Integer.TryParse(TextBox1.Text, ix) Then
             TextBox1.Text = ix
         Else
             TextBox1.Text = ""
@@ -819,9 +814,7 @@ Public Class Form1
 
     Private Sub RadioButton2_GotFocus(sender As Object, e As EventArgs) Handles RadioButton2.GotFocus
         Dim ix As Integer
-        Dim theResult As Boolean
-        theResult = Integer.TryParse(TextBox1.Text, ix)
-        If theResult Then
+        If Integer.TryParse(TextBox1.Text, ix) Then
             TextBox1.Text = ix
         Else
             TextBox1.Text = ""
@@ -830,9 +823,7 @@ Public Class Form1
 
     Private Sub RadioButton4_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton4.CheckedChanged
         Dim ix As Integer
-        Dim theResult As Boolean
-        theResult = Integer.TryParse(TextBox1.Text, ix)
-        If theResult Then
+        If Integer.TryParse(TextBox1.Text, ix) Then
             TextBox1.Text = ix
         Else
             TextBox1.Text = ""
@@ -842,10 +833,8 @@ Public Class Form1
 
     Private Sub RadioButton5_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton5.CheckedChanged
         Dim ix As Integer
-        Dim theResult As Boolean
         ' Amounts with separators such as "1,000" fail the parse and clear the box.
-        theResult = Integer.TryParse(TextBox1.Text, ix)
-        If theResult Then
+        If Integer.TryParse(TextBox1.Text, ix) Then
             TextBox1.Text = ix
         Else
             TextBox1.Text = ""
@@ -935,7 +924,6 @@ Public Class Form1
             ' Keys 0 to 3 set c on every row that has a selected cell; other keys change nothing.
             ' The grid is read-only to the user, so c is only ever written in code.
             Dim ii As Integer = Cell.RowIndex
-            Dim jj As Integer = Cell.ColumnIndex
             '変更時色塗りする
             If e.KeyChar = "0" Then
                 TDGV.Item(19, ii).Value = 0
@@ -1277,7 +1265,6 @@ Public Class Form1
     End Sub
 
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
-        Dim w As Integer = StatusStrip2.Height
         Dim i As Integer = SplitContainer2.Width
         SplitContainer2.Orientation = Orientation.Vertical
         SplitContainer2.SplitterDistance = i / 2
