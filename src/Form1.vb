@@ -613,37 +613,37 @@ Public Class Form1
         If dg = 0 Then
             Exit Sub
         End If
-        Dim AAA As String = TextBox1.Text
+        Dim SearchText As String = TextBox1.Text
         ' With Ctrl, Shift or Alt held, the filter is left unchanged, but columns, colours and
         ' totals are still refreshed below. Because Button4 is the AcceptButton, Enter alone runs
         ' the filter.
         If (System.Windows.Forms.Control.ModifierKeys And (Keys.KeyCode Or Keys.Modifiers)) <> 0 Then
             '修飾キーが押されている場合は抽出しない
         Else
-            If AAA = "" Then
+            If SearchText = "" Then
                 dview.RowFilter = "" '全行抽出
             Else
                 If RadioButton1.Checked Then
                     ' The numeric check keeps quotes out of the filter expression. Codes are
                     ' compared as text, so '0123' does not match a stored '123'.
-                    If Not IsNumeric(AAA) Then
+                    If Not IsNumeric(SearchText) Then
                         MsgBox("適切な科目コードを入力してください。", MsgBoxStyle.Exclamation)
                         TextBox1.Focus()
                         Exit Sub
                     Else
                         With dview
-                            NowFilter = "借方コード='" & AAA & "'" 'フィルタ条件を保存
+                            NowFilter = "借方コード='" & SearchText & "'" 'フィルタ条件を保存
                             BaseFilter = NowFilter
                             .RowFilter = NowFilter 'フィルタ
                         End With
                     End If
                 ElseIf RadioButton2.Checked Then
-                    If Not IsNumeric(AAA) Then
+                    If Not IsNumeric(SearchText) Then
                         MsgBox("適切な科目コードを入力してください。", MsgBoxStyle.Exclamation)
                         TextBox1.Focus()
                         Exit Sub
                     Else
-                        NowFilter = "貸方コード='" & AAA & "'" 'フィルタ条件を保存
+                        NowFilter = "貸方コード='" & SearchText & "'" 'フィルタ条件を保存
                         BaseFilter = NowFilter 'ベースフィルタを保存
                         dview.RowFilter = NowFilter
                     End If
@@ -651,30 +651,30 @@ Public Class Form1
                     ' Single quotes are doubled so they stay inside the string literal. Wildcards
                     ' at both ends make a contains match. Unlike the code filters, this one leaves
                     ' BaseFilter unchanged.
-                    NowFilter = "摘要 like '*" & AAA.Replace("'", "''") & "*'" 'フィルタ条件を保存
+                    NowFilter = "摘要 like '*" & SearchText.Replace("'", "''") & "*'" 'フィルタ条件を保存
                     dview.RowFilter = NowFilter
                 ElseIf RadioButton4.Checked Then
-                    If Not IsNumeric(AAA) Then
+                    If Not IsNumeric(SearchText) Then
                         MsgBox("適切な科目コードを入力してください。", MsgBoxStyle.Exclamation)
                         TextBox1.Focus()
                         Exit Sub
                     Else
                         With dview
-                            NowFilter = "借方コード='" & AAA & "'or 貸方コード='" & AAA & "'" 'フィルタ条件を保存
+                            NowFilter = "借方コード='" & SearchText & "'or 貸方コード='" & SearchText & "'" 'フィルタ条件を保存
                             BaseFilter = NowFilter
 
                             dview.RowFilter = NowFilter
                         End With
                     End If
                 ElseIf RadioButton5.Checked Then
-                    If Not IsNumeric(AAA) Then
+                    If Not IsNumeric(SearchText) Then
                         MsgBox("金額を入力してください。", MsgBoxStyle.Exclamation)
                         TextBox1.Focus()
                         Exit Sub
                     Else
                         ' The amount columns are long, so the quoted text is converted to a number
                         ' when compared. Entering 5000 matches rows with 5000 on either side.
-                        NowFilter = "借方金額='" & AAA & "'or 貸方金額='" & AAA & "'" 'フィルタ条件を保存
+                        NowFilter = "借方金額='" & SearchText & "'or 貸方金額='" & SearchText & "'" 'フィルタ条件を保存
                         BaseFilter = NowFilter
                         dview.RowFilter = NowFilter
                     End If
@@ -876,8 +876,8 @@ Public Class Form1
         Dim c1 As Integer = 0
         Dim c2 As Integer = 0
         Dim c3 As Integer = 0
-        Dim kcount As Long = 0
-        Dim ftotal As Long
+        Dim DebitTotal As Long = 0
+        Dim CreditTotal As Long
         '件数のカウント
         Dim i As Integer = TDGV.RowCount
         While x < i
@@ -889,31 +889,31 @@ Public Class Form1
                 c3 += 1
             End If
             ' Index 2 is 借方金額 and index 10 is 貸方金額.
-            kcount += TDGV.Item(2, x).Value
-            ftotal += TDGV.Item(10, x).Value
+            DebitTotal += TDGV.Item(2, x).Value
+            CreditTotal += TDGV.Item(10, x).Value
             x += 1
         End While
         ToolStripStatusLabel1.Text = "●データ数 " & i & "  チェック1の数 " & c1 & "  チェック2の数 " & c2 & "  チェック3の数 " & c3
-        ToolStripStatusLabel2.Text = " ●借方金額合計" & Format(kcount, "#,#") & "  貸方金額合計 " & Format(ftotal, "#,#")
+        ToolStripStatusLabel2.Text = " ●借方金額合計" & Format(DebitTotal, "#,#") & "  貸方金額合計 " & Format(CreditTotal, "#,#")
     End Sub
 
     Private Sub DataGridView1_CellMouseUp(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseUp, DataGridView2.CellMouseUp
         Dim x As Integer
-        Dim kcount As Long = 0
-        Dim ftotal As Long = 0
+        Dim DebitTotal As Long = 0
+        Dim CreditTotal As Long = 0
         Dim i As Integer = TDGV.RowCount
         ' Only selected cells in the two amount columns are added. Selecting debit 10,000 and
         ' credit 8,000 shows 差額 2,000.
         For x = 0 To i - 1
-            If TDGV.Item(2, x).Selected Then kcount += TDGV.Item(2, x).Value
-            If TDGV.Item(10, x).Selected Then ftotal += TDGV.Item(10, x).Value
+            If TDGV.Item(2, x).Selected Then DebitTotal += TDGV.Item(2, x).Value
+            If TDGV.Item(10, x).Selected Then CreditTotal += TDGV.Item(10, x).Value
         Next
 
         ' The label is cleared only when both sums are zero.
-        If kcount = 0 And ftotal = 0 Then
+        If DebitTotal = 0 And CreditTotal = 0 Then
             ToolStripStatusLabel3.Text = ""
         Else
-            ToolStripStatusLabel3.Text = " ●選択金額：借方 " & Format(kcount, "#,#") & " 貸方 " & Format(ftotal, "#,#") & " 差額 " & Format(kcount - ftotal, "#,#")
+            ToolStripStatusLabel3.Text = " ●選択金額：借方 " & Format(DebitTotal, "#,#") & " 貸方 " & Format(CreditTotal, "#,#") & " 差額 " & Format(DebitTotal - CreditTotal, "#,#")
         End If
     End Sub
 
