@@ -540,20 +540,20 @@ Public Class Form1
 
         '列幅の調整計算
 
-        TDGV.Columns("日付").Width = "80"
-        TDGV.Columns("No").Width = "50"
-        TDGV.Columns("借方コード").Width = "55"
-        TDGV.Columns("貸方コード").Width = "55"
-        TDGV.Columns("借方部門コード").Width = "25"
-        TDGV.Columns("貸方部門コード").Width = "25"
-        TDGV.Columns("借方補助コード").Width = "25"
-        TDGV.Columns("貸方補助コード").Width = "25"
-        TDGV.Columns("借方補助").Width = "55"
-        TDGV.Columns("貸方補助").Width = "55"
-        TDGV.Columns("借方部門").Width = "55"
-        TDGV.Columns("貸方部門").Width = "55"
-        TDGV.Columns("借方消費税").Width = "25"
-        TDGV.Columns("貸方消費税").Width = "25"
+        TDGV.Columns("日付").Width = 80
+        TDGV.Columns("No").Width = 50
+        TDGV.Columns("借方コード").Width = 55
+        TDGV.Columns("貸方コード").Width = 55
+        TDGV.Columns("借方部門コード").Width = 25
+        TDGV.Columns("貸方部門コード").Width = 25
+        TDGV.Columns("借方補助コード").Width = 25
+        TDGV.Columns("貸方補助コード").Width = 25
+        TDGV.Columns("借方補助").Width = 55
+        TDGV.Columns("貸方補助").Width = 55
+        TDGV.Columns("借方部門").Width = 55
+        TDGV.Columns("貸方部門").Width = 55
+        TDGV.Columns("借方消費税").Width = 25
+        TDGV.Columns("貸方消費税").Width = 25
         TDGV.Columns("摘要").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
 
         '表示するカラムごとのプロパティを設定します。
@@ -1182,20 +1182,20 @@ Public Class Form1
         End If
         TDGV.DataSource = dview
 
-        TDGV.Columns("日付").Width = "80"
-        TDGV.Columns("No").Width = "50"
-        TDGV.Columns("借方コード").Width = "55"
-        TDGV.Columns("貸方コード").Width = "55"
-        TDGV.Columns("借方部門コード").Width = "25"
-        TDGV.Columns("貸方部門コード").Width = "25"
-        TDGV.Columns("借方補助コード").Width = "25"
-        TDGV.Columns("貸方補助コード").Width = "25"
-        TDGV.Columns("借方補助").Width = "55"
-        TDGV.Columns("貸方補助").Width = "55"
-        TDGV.Columns("借方部門").Width = "55"
-        TDGV.Columns("貸方部門").Width = "55"
-        TDGV.Columns("借方消費税").Width = "25"
-        TDGV.Columns("貸方消費税").Width = "25"
+        TDGV.Columns("日付").Width = 80
+        TDGV.Columns("No").Width = 50
+        TDGV.Columns("借方コード").Width = 55
+        TDGV.Columns("貸方コード").Width = 55
+        TDGV.Columns("借方部門コード").Width = 25
+        TDGV.Columns("貸方部門コード").Width = 25
+        TDGV.Columns("借方補助コード").Width = 25
+        TDGV.Columns("貸方補助コード").Width = 25
+        TDGV.Columns("借方補助").Width = 55
+        TDGV.Columns("貸方補助").Width = 55
+        TDGV.Columns("借方部門").Width = 55
+        TDGV.Columns("貸方部門").Width = 55
+        TDGV.Columns("借方消費税").Width = 25
+        TDGV.Columns("貸方消費税").Width = 25
         TDGV.Columns("摘要").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
 
         '表示するカラムごとのプロパティを設定します。
