@@ -1,6 +1,6 @@
 Public Class CheckTests
     <Fact>
-    Sub J4_Keys0To3SetTheChecksColoursAndCounts()
+    Sub Keys0To3SetTheChecksColoursAndCounts()
         Using f = Import(Shown())
             Dim grid = f.DataGridView1
             Press(grid, "1"c, 0, 2)
@@ -15,7 +15,7 @@ Public Class CheckTests
     End Sub
 
     <Fact>
-    Sub J5_SelectedAmountsGiveDebitCreditAndDifference()
+    Sub SelectedAmountsGiveDebitCreditAndDifference()
         Using f = Import(Shown())
             Dim grid = f.DataGridView1
             grid.ClearSelection()
@@ -32,7 +32,7 @@ Public Class CheckTests
     End Sub
 
     <Fact>
-    Sub J6_ViewsShowTheCheckedRows()
+    Sub ViewsShowTheCheckedRows()
         Using f = Import(Shown())
             Dim grid = f.DataGridView1
             Press(grid, "1"c, 0)
@@ -61,7 +61,7 @@ Public Class CheckTests
     End Sub
 
     <Fact>
-    Sub J6_ResetClearsTheShownRowsOnly()
+    Sub ResetClearsTheShownRowsOnly()
         Using f = Import(Shown())
             Dim grid = f.DataGridView1
             Press(grid, "1"c, 0, 1, 3)
@@ -75,7 +75,7 @@ Public Class CheckTests
     End Sub
 
     <Fact>
-    Sub J6_CopyPutsTheSelectionWithHeadersOnTheClipboard()
+    Sub CopyPutsTheSelectionWithHeadersOnTheClipboard()
         Using f = Import(Shown())
             Dim grid = f.DataGridView1
             grid.ClearSelection()
@@ -92,7 +92,7 @@ Public Class CheckTests
     End Sub
 
     <Fact>
-    Sub J6_AlternateRowColourGoesOffAndOn()
+    Sub AlternateRowColourGoesOffAndOn()
         Using f = Import(Shown())
             Dim grid = f.DataGridView1
             f.無効ToolStripMenuItem.PerformClick()
@@ -106,7 +106,7 @@ Public Class CheckTests
     End Sub
 
     <Fact>
-    Sub J11_SortKeepsTheCheckColours()
+    Sub SortKeepsTheCheckColours()
         Using f = Import(Shown())
             Dim grid = f.DataGridView1
             Press(grid, "1"c, 0)
@@ -120,7 +120,7 @@ Public Class CheckTests
     End Sub
 
     <Fact>
-    Sub J8_FontSizeItemsSetTheFontTheCellsAreDrawnWith()
+    Sub FontSizeItemsSetTheFontTheCellsAreDrawnWith()
         Using f = Import(Shown())
             Dim grid = f.DataGridView1
             For Each item In {f.ToolStripMenuItem6, f.ToolStripMenuItem5, f.ToolStripMenuItem4, f.ToolStripMenuItem3, f.ToolStripMenuItem2}
@@ -142,7 +142,7 @@ Public Class CheckTests
     End Sub
 
     <Fact>
-    Sub J12_ResetAndCopyWorkOnTheSecondGrid()
+    Sub ResetAndCopyWorkOnTheSecondGrid()
         Using f = Import(Shown())
             Press(f.DataGridView1, "3"c, 0, 1, 2, 3)
             Dim grid = f.DataGridView2

@@ -1,6 +1,6 @@
 Public Class FilterTests
     <Fact>
-    Sub J3_DescriptionFilterTakesAQuoteAndEmptyTextShowsAll()
+    Sub DescriptionFilterTakesAQuoteAndEmptyTextShowsAll()
         Using f = Import(Shown())
             Filter(f, f.RadioButton3, "O'Neil")
             Assert.Equal({3}, Numbers(f.DataGridView1))
@@ -10,7 +10,7 @@ Public Class FilterTests
     End Sub
 
     <Fact>
-    Sub J3_NonNumericCodeOrAmountWarnsAndChangesNothing()
+    Sub NonNumericCodeOrAmountWarnsAndChangesNothing()
         Using f = Import(Shown())
             Filter(f, f.RadioButton2, "411")
             For Each radio In {f.RadioButton1, f.RadioButton2, f.RadioButton4, f.RadioButton5}
@@ -25,7 +25,7 @@ Public Class FilterTests
     End Sub
 
     <Fact>
-    Sub J7_F1ToF5PickTheSearchField()
+    Sub F1ToF5PickTheSearchField()
         Using f = Import(Shown())
             'F2 first: 借方コード is checked at start, so F1 is tried after another field
             Dim cases = {
@@ -45,7 +45,7 @@ Public Class FilterTests
     End Sub
 
     <Fact>
-    Sub J7_ColumnsShowAndHideAlsoAfterAFilter()
+    Sub ColumnsShowAndHideAlsoAfterAFilter()
         Using f = Import(Shown())
             Dim grid = f.DataGridView1
             Dim shown = Function(name As String) grid.Columns(name).Visible
@@ -66,7 +66,7 @@ Public Class FilterTests
     End Sub
 
     <Fact>
-    Sub J12_ImportAndFilterWorkOnTheGridThatLastHadTheFocus()
+    Sub ImportAndFilterWorkOnTheGridThatLastHadTheFocus()
         Using f = Import(Shown())
             Raise(f.DataGridView2, "OnGotFocus", EventArgs.Empty)
             Import(f, R4("2021/06/01", 7, "111", "現金", 700, "411", "売上高", 700, "二つ目"),

@@ -1,6 +1,6 @@
 Public Class ImportTests
     <Fact>
-    Sub J2_ImportShowsTheRowsInTheMainGridWithTotals()
+    Sub ImportShowsTheRowsInTheMainGridWithTotals()
         Dim f = Shown()
         Dim path = WriteR4()
         Pick(f.Button1, f.OpenFileDialog1, path)

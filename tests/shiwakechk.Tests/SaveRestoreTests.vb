@@ -1,6 +1,6 @@
 Public Class SaveRestoreTests
     <Fact>
-    Sub J9_SavedWorkComesBackWithItsChecks()
+    Sub SavedWorkComesBackWithItsChecks()
         Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "work" & Guid.NewGuid().ToString("N") & ".sck")
         Using f = Import(Shown())
             Press(f.DataGridView1, "1"c, 0)
@@ -24,7 +24,7 @@ Public Class SaveRestoreTests
     End Sub
 
     <Fact>
-    Sub J9_AfterEitherDialogTheFocusLeavesItsButtonSoTheKeysReachTheGrid()
+    Sub AfterEitherDialogTheFocusLeavesItsButtonSoTheKeysReachTheGrid()
         Using f = Import(Shown())
             For Each button In {f.Button3, f.Button5}
                 button.Focus()

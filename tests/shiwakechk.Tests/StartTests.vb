@@ -2,7 +2,7 @@ Imports System.Diagnostics
 
 Public Class StartTests
     <Fact>
-    Sub J1_ProgramStartsThroughItsOwnStartAndShowsTheTitle()
+    Sub ProgramStartsThroughItsOwnStartAndShowsTheTitle()
         Dim info As New ProcessStartInfo("mono", IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "shiwakechk.exe")) With {
             .UseShellExecute = False, .RedirectStandardError = True}
         Dim errors As New Text.StringBuilder
@@ -22,7 +22,7 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Sub J10_ShortcutKeysWindowListsTheKeys()
+    Sub ShortcutKeysWindowListsTheKeys()
         Using f = Shown()
             f.ショートカットキーの表示ToolStripMenuItem.PerformClick()
             Application.DoEvents()
